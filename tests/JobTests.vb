@@ -28,4 +28,16 @@ Public Class JobTests
     Public Sub AllPermissionsHoldSecurityAdministration()
         Assert.Contains(Permissions.SecurityAdministration, Permissions.AllPermissions)
     End Sub
+
+    <Fact>
+    Public Sub LoaderFoundUnderItsModuleNameReturnsTheModelFragment()
+        Using container As New CompositionContainer(New AssemblyCatalog(GetType(DataWorkspace).Assembly))
+            Dim loader = container.GetExports(Of IModuleDefinitionLoader, IDictionary(Of String, Object))().
+                Single(Function(export) CStr(export.Metadata("ModuleName")) = "LightSwitchCommonModule").Value
+            Assert.Null(loader.GetModelResourceManager())
+            Using fragment = Assert.Single(loader.LoadModelFragments())
+                Assert.Equal("ModelFragment", XDocument.Load(fragment).Root.Name.LocalName)
+            End Using
+        End Using
+    End Sub
 End Class
